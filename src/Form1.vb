@@ -29,6 +29,8 @@ Public Class Form1
         Dim ccd As New ChooseContactDialog
         Dim drf As DialogResult
         drf = ccd.ShowDialog
+        ' With no contact picked there is nothing to send, so only Exit is left.
+        MenuItem2.Enabled = (drf = Windows.Forms.DialogResult.OK)
         If (drf = Windows.Forms.DialogResult.OK) Then
             CheckBox1.Text = ccd.SelectedContact.MobileTelephoneNumber
             CheckBox2.Text = ccd.SelectedContact.BusinessTelephoneNumber

@@ -4,9 +4,10 @@ Public Class Form1Tests
 
     ' Runs Form1 as the program does (Application.Run), answers the chooser as a user would (picks
     ' the contact listed as pick and presses OK, or presses Cancel when pick is Nothing), ticks the
-    ' boxes numbered in ticks, then presses the menu item at press. Returns the texts of the name
-    ' label and the five boxes as they stood before the press, once the message loop has ended.
-    Private Shared Function RunForm(ByVal contact As String, ByVal pick As String, ByVal ticks As Integer(), ByVal press As Integer) As String()
+    ' boxes numbered in ticks, then presses the menu items numbered in presses, each one only if it
+    ' is enabled. Returns the texts of the name label and the five boxes as they stood before the
+    ' presses, once the message loop has ended.
+    Private Shared Function RunForm(ByVal contact As String, ByVal pick As String, ByVal ticks As Integer(), ByVal presses As Integer()) As String()
         File.WriteAllText("Contacts.csv", Header + Environment.NewLine + contact + Environment.NewLine)
         Dim texts As String() = Nothing
         Dim failure As Exception = Nothing
@@ -32,7 +33,9 @@ Public Class Form1Tests
                                     CType(form.Controls("CheckBox" & i), CheckBox).Checked = True
                                 Next
                                 texts = {"Label1", "CheckBox1", "CheckBox2", "CheckBox3", "CheckBox4", "CheckBox5"}.Select(Function(name) form.Controls(name).Text).ToArray()
-                                form.Menu.MenuItems(press).PerformClick()
+                                For Each press As Integer In presses
+                                    If form.Menu.MenuItems(press).Enabled Then form.Menu.MenuItems(press).PerformClick()
+                                Next
                             End If
                         End Sub
                     timer.Start()
@@ -52,19 +55,22 @@ Public Class Form1Tests
     <InlineData("Anna,Berg,+101,+102,+103,+104,+105", "Anna Berg")>
     <InlineData(",Ortega,+101,+102,+103,+104,+105", "Ortega")>
     Public Sub PickedContactFillsNameAndNumbers(ByVal contact As String, ByVal name As String)
-        Assert.Equal({name, "+101", "+102", "+103", "+104", "+105"}, RunForm(contact, name, {}, 0))
+        Assert.Equal({name, "+101", "+102", "+103", "+104", "+105"}, RunForm(contact, name, {}, {0}))
     End Sub
 
     <Fact>
-    Public Sub CancelKeepsFormTextsAndExitEndsTheLoop()
+    Public Sub CancelKeepsFormTextsSendsNothingAndExitEndsTheLoop()
+        File.Delete("Tmail.txt")
         Assert.Equal({"Label1", "Mobile Number", "Work Number", "Home Number", "Work2 Number", "Home2 Number"},
-                     RunForm("Anna,Berg,+101,+102,+103,+104,+105", Nothing, {}, 0))
+                     RunForm("Anna,Berg,+101,+102,+103,+104,+105", Nothing, {1}, {1, 0}))
+        Threading.Thread.Sleep(3000)
+        Assert.False(File.Exists("Tmail.txt"), "Send SMS sent a message with no contact picked")
     End Sub
 
     <Fact>
     Public Sub SendSmsHandsNameAndCheckedNumbersToTmail()
         File.Delete("Tmail.txt")
-        RunForm("Jo ""JJ"",Doe,+101,+102,+103,+104,+105", "Jo ""JJ"" Doe", {2, 4}, 1)
+        RunForm("Jo ""JJ"",Doe,+101,+102,+103,+104,+105", "Jo ""JJ"" Doe", {2, 4}, {1})
         Dim waited As Integer = 0
         While Not File.Exists("Tmail.txt") AndAlso waited < 20000
             Threading.Thread.Sleep(100)
